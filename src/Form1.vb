@@ -26,6 +26,7 @@ Public Class Form1
         Slider = 255
         PictureBox1.BackgroundImage = BM
         TrackBar1.Value = Slider
+        NumericUpDown1.Value = Slider
         RadioButton18.Checked = True
         RadioButton2.Checked = True
         SetSelectedColour()
