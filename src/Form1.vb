@@ -609,6 +609,7 @@ Public Class Form1
         e.Graphics.FillRectangle(Brushes.Black, 0, 0, 64, 64)
         Dim Brush As New SolidBrush(SelectedColour)
         e.Graphics.FillEllipse(Brush, 10, 10, 108, 44)
+        Brush.Dispose()
     End Sub
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
         'Copy the hex value into string for use with possible future colour programmings on other/applicable media;
@@ -673,6 +674,7 @@ Public Class Form1
                     i = (255 * (240 - LR)) / 240
                     BLUE = New Pen(Color.FromArgb(0, 0, i))
                     e.Graphics.DrawLine(BLUE, 0, LR, 12, LR)
+                    BLUE.Dispose()
                 Next
             Case "GB - R"
                 Dim RED As Pen
@@ -680,6 +682,7 @@ Public Class Form1
                     i = (255 * (240 - LR)) / 240
                     RED = New Pen(Color.FromArgb(i, 0, 0))
                     e.Graphics.DrawLine(RED, 0, LR, 12, LR)
+                    RED.Dispose()
                 Next
             Case "BR - G"
                 Dim GREEN As Pen
@@ -687,12 +690,14 @@ Public Class Form1
                     i = (255 * (240 - LR)) / 240
                     GREEN = New Pen(Color.FromArgb(0, i, 0))
                     e.Graphics.DrawLine(GREEN, 0, LR, 12, LR)
+                    GREEN.Dispose()
                 Next
             Case "CX - H", "SV - H", "KL - H", "PQ - H"
                 For LR = 0 To 240 '241
                     Dim X As Double = (120 - LR) / 40
                     Dim BR As Pen = New Pen(Color.FromArgb(ColourCurve(X, False), ColourCurve(X + 2, False), ColourCurve(X - 2, False)))
                     e.Graphics.DrawLine(BR, 0, LR, 12, LR)
+                    BR.Dispose()
                 Next
             Case "Cheese slice"
                 For j = 0 To 240 '241
@@ -701,8 +706,10 @@ Public Class Form1
                     Dim X1 As Double = (0 - (240 - j)) / (80)
                     Dim BR As Pen = New Pen(Color.FromArgb(ColourCurve(X1, True), ColourCurve(X1 + 2, True), ColourCurve(X1 - 2, True)))
                     e.Graphics.DrawLine(BR, 0, j, 6, j)
+                    BR.Dispose()
                     BR = New Pen(Color.FromArgb(ColourCurve(X1 + 3, True), ColourCurve(X1 + 5, True), ColourCurve(X1 + 1, True)))
                     e.Graphics.DrawLine(BR, 6, j, 12, j)
+                    BR.Dispose()
                 Next
             Case "HX - C", "HV - S", "HL - K", "HP - Q", "HQ - P"
                 Exit Sub
@@ -712,6 +719,7 @@ Public Class Form1
                     i = (255 * (240 - LR)) / 240
                     WHITE = New Pen(Color.FromArgb(i, i, i))
                     e.Graphics.DrawLine(WHITE, 0, LR, 12, LR)
+                    WHITE.Dispose()
                 Next
         End Select
     End Sub
