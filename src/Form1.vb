@@ -185,30 +185,30 @@ Public Class Form1
                 Label4.Text = "Blueness (B)"
                 For i = 0 To 288 '289
                     For j = 0 To 288
-                        r = Constrain(i)
-                        g = Constrain(288 - j)
-                        b = Slider
-                        BM.SetPixel(i, j, Color.FromArgb(r, g, b))
+                        R = Constrain(i)
+                        G = Constrain(288 - j)
+                        B = Slider
+                        BM.SetPixel(i, j, Color.FromArgb(R, G, B))
                     Next j
                 Next i
             Case "GB - R" 'Redness(r)-Green(g)-Blue(b) Cube
                 Label4.Text = "Redness (R)"
                 For i = 0 To 288 '289
                     For j = 0 To 288
-                        g = Constrain(i)
-                        b = Constrain(288 - j)
-                        r = Slider
-                        BM.SetPixel(i, j, Color.FromArgb(r, g, b))
+                        G = Constrain(i)
+                        B = Constrain(288 - j)
+                        R = Slider
+                        BM.SetPixel(i, j, Color.FromArgb(R, G, B))
                     Next j
                 Next i
             Case "BR - G" 'Greenness(g)-Blue(b)-Red(r) Cube
                 Label4.Text = "Greenness (G)"
                 For i = 0 To 288 '289
                     For j = 0 To 288
-                        b = Constrain(i)
-                        r = Constrain(288 - j)
-                        g = Slider
-                        BM.SetPixel(i, j, Color.FromArgb(r, g, b))
+                        B = Constrain(i)
+                        R = Constrain(288 - j)
+                        G = Slider
+                        BM.SetPixel(i, j, Color.FromArgb(R, G, B))
                     Next j
                 Next i
             Case "HC - X"
@@ -455,7 +455,7 @@ Public Class Form1
     ''' <summary>
     ''' Gives 0 for the first 16 positions, 0..255 across the next 256, and 255 for the last 17.
     ''' </summary>
-    Private Function constrain(ByVal x)
+    Private Function Constrain(ByVal x)
         If x < 16 Then
             Return 0
         ElseIf x > 271 Then
